@@ -1,0 +1,65 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Result As System.Windows.Forms.Label
+    Friend WithEvents shootingnr As System.Windows.Forms.Label
+    Friend WithEvents Resultlist As System.Windows.Forms.RichTextBox
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents ausschalter As System.Windows.Forms.Timer
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents leer As System.Windows.Forms.TextBox
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents showl As System.Windows.Forms.Timer
+    Friend WithEvents LG_check As System.Windows.Forms.CheckBox
+    Friend WithEvents RichTextBox2a As System.Windows.Forms.RichTextBox
+    Friend WithEvents Button15 As System.Windows.Forms.Button
+    Friend WithEvents Button17 As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents RX_data As System.Windows.Forms.Timer
+    Friend WithEvents TB_P7 As System.Windows.Forms.TextBox
+    Friend WithEvents TB_P5 As System.Windows.Forms.TextBox
+    Friend WithEvents TB_P4 As System.Windows.Forms.TextBox
+    Friend WithEvents TB_P3 As System.Windows.Forms.TextBox
+    Friend WithEvents TB_P2 As System.Windows.Forms.TextBox
+    Friend WithEvents TB_P1 As System.Windows.Forms.TextBox
+    Friend WithEvents Button19 As System.Windows.Forms.Button
+    Friend WithEvents Button20 As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button22 As System.Windows.Forms.Button
+    Friend WithEvents B_Serie1 As System.Windows.Forms.Button
+    Friend WithEvents B_Serie2 As System.Windows.Forms.Button
+    Friend WithEvents B_Serie3 As System.Windows.Forms.Button
+    Friend WithEvents B_Serie4 As System.Windows.Forms.Button
+    Friend WithEvents B_Serie5 As System.Windows.Forms.Button
+    Friend WithEvents B_Serie6 As System.Windows.Forms.Button
+    Friend WithEvents B_Serie_all As System.Windows.Forms.Button
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents MELRATRA_Version As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TB_P6 As System.Windows.Forms.TextBox
+    Friend WithEvents Logbox1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+
+End Class
