@@ -407,6 +407,7 @@ L0:
             ' Only the defaults are written here and laden() is not called, so the settings keep
             ' their current values for this run.
             Dim objWriter As System.IO.StreamWriter = System.IO.File.CreateText(file)
+            objWriter.NewLine = vbCrLf
             objWriter.WriteLine("")
             objWriter.WriteLine("250")
             objWriter.WriteLine("50")

@@ -62,6 +62,7 @@ Partial Class Form1
         Me.B_Serie_all = New System.Windows.Forms.Button()
         Me.TextBox3 = New System.Windows.Forms.TextBox()
         Me.MELRATRA_Version = New System.Windows.Forms.Label()
+        Me.VIASS_Version = New System.Windows.Forms.Label()
         Me.Label12 = New System.Windows.Forms.Label()
         Me.TB_P6 = New System.Windows.Forms.TextBox()
         Me.Logbox1 = New System.Windows.Forms.RichTextBox()
@@ -548,6 +549,15 @@ Partial Class Form1
         Me.MELRATRA_Version.TabIndex = 682
         Me.MELRATRA_Version.Text = "MELRATRA_Version"
         '
+        'VIASS_Version
+        '
+        Me.VIASS_Version.AutoSize = True
+        Me.VIASS_Version.Location = New System.Drawing.Point(600, 46)
+        Me.VIASS_Version.Name = "VIASS_Version"
+        Me.VIASS_Version.Size = New System.Drawing.Size(20, 13)
+        Me.VIASS_Version.TabIndex = 688
+        Me.VIASS_Version.Text = "V2"
+        '
         'Label12
         '
         Me.Label12.AutoSize = True
@@ -656,6 +666,7 @@ Partial Class Form1
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Label12)
         Me.Controls.Add(Me.MELRATRA_Version)
+        Me.Controls.Add(Me.VIASS_Version)
         Me.Controls.Add(Me.TextBox3)
         Me.Controls.Add(Me.TextBox2)
         Me.Controls.Add(Me.B_Serie_all)

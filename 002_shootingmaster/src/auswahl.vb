@@ -1,0 +1,3 @@
+Public Class auswahl
+
+End Class

@@ -1,0 +1,42 @@
+' Stand-in for the DataReceived event of the runtime's SerialPort: Mono never raises it (its internal
+' OnDataReceived has no caller). Under Mono this SerialPort watches BytesToRead while the port is open
+' and raises DataReceived through that internal method, on its own thread as the runtime would; where
+' the runtime raises the event itself, it adds nothing.
+Imports System.ComponentModel
+Imports System.IO.Ports
+Imports System.Reflection
+Imports System.Threading
+
+Public Class DataReceivedSerialPort
+    Inherits SerialPort
+
+    Private stopped As Boolean
+
+    Public Sub New(ByVal container As IContainer)
+        MyBase.New(container)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            Dim watcher As New Thread(AddressOf Watch)
+            watcher.IsBackground = True
+            watcher.Start()
+        End If
+    End Sub
+
+    Private Sub Watch()
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim raise As MethodInfo = GetType(SerialPort).GetMethod("OnDataReceived", flags, Nothing, {GetType(SerialDataReceivedEventArgs)}, Nothing)
+        Dim args As Object = Activator.CreateInstance(GetType(SerialDataReceivedEventArgs), flags, Nothing, {SerialData.Chars}, Nothing)
+        Do Until stopped
+            Thread.Sleep(20)
+            Try
+                If IsOpen AndAlso BytesToRead > 0 Then raise.Invoke(Me, {args})
+            Catch ex As Exception
+                ' The port was closed while it was being read; the next round finds it closed.
+            End Try
+        Loop
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        stopped = True
+        MyBase.Dispose(disposing)
+    End Sub
+End Class
