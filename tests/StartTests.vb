@@ -3,9 +3,14 @@ Imports System.IO
 Imports System.IO.Ports
 
 Public Class StartTests
+    Implements IDisposable
 
     Public Sub New()
         ListenToSpeech()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseForms()
     End Sub
 
     <Fact>

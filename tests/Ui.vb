@@ -33,4 +33,11 @@ Public Module Ui
         Loop While Date.Now < ende
         Return until Is Nothing
     End Function
+
+    ''' <summary>Closes what a test left open, so that no timer of it runs on into the next test.</summary>
+    Public Sub CloseForms()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+    End Sub
 End Module

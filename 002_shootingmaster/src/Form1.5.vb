@@ -221,6 +221,9 @@ Partial Public Class Form1
                 SP_Total()
             End If
 
+            If Result2(0) = "4004" Then
+                Seriennummer = Result2(1).Split(vbCr)(0)
+            End If
 
         Next
 

@@ -1,13 +1,16 @@
-' Stand-in for the DataReceived event of the runtime's SerialPort: Mono never raises it (its internal
-' OnDataReceived has no caller). Under Mono this SerialPort watches BytesToRead while the port is open
-' and raises DataReceived through that internal method, on its own thread as the runtime would; where
-' the runtime raises the event itself, it adds nothing.
+' Stand-in for two behaviours of the .NET Framework's SerialPort that Mono's lacks, so that the programs
+' read the device under Mono as they do on Windows:
+' - Mono never raises DataReceived (its internal OnDataReceived has no caller). Under Mono this port
+'   watches BytesToRead while it is open and raises DataReceived through that internal method, on its
+'   own thread as the runtime would; where the runtime raises the event itself, it adds nothing.
+' - Mono's ReadExisting waits up to ReadTimeout for data when none is there; the .NET Framework's
+'   returns at once with what has arrived, which may be nothing.
 Imports System.ComponentModel
 Imports System.IO.Ports
 Imports System.Reflection
 Imports System.Threading
 
-Public Class DataReceivedSerialPort
+Public Class MonoSerialPort
     Inherits SerialPort
 
     Private stopped As Boolean
@@ -20,6 +23,11 @@ Public Class DataReceivedSerialPort
             watcher.Start()
         End If
     End Sub
+
+    Public Shadows Function ReadExisting() As String
+        If BytesToRead = 0 Then Return ""
+        Return MyBase.ReadExisting()
+    End Function
 
     Private Sub Watch()
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
