@@ -10,7 +10,7 @@ Public Class ConnectTests
         CloseForms()
     End Sub
 
-    Private Shared Function Connect001(ByVal device As DeviceLine) As Global.VIESW.Form1
+    Friend Shared Function Connect001() As Global.VIESW.Form1
         Dim f = Global.VIESW.My.MyProject.Forms.Form1
         f.Show()
         f.ComboBox1.Text = "/dev/ttyUSB0"
@@ -22,7 +22,7 @@ Public Class ConnectTests
     <Fact>
     Public Sub VIESW_ConnectsAndReadsTheDevice()
         Using device As New DeviceLine("serial=VS123456789", "offset=3;-4")
-            Dim f = Connect001(device)
+            Dim f = Connect001()
             Assert.True(Pump(15, Function() Speech().Contains("SAPI: OK")))
             Assert.Equal("connected on /dev/ttyUSB0", f.Label1.Text)
             Assert.Equal("V1.31", f.t_firmware.Text)
@@ -40,7 +40,7 @@ Public Class ConnectTests
     <Fact>
     Public Sub VIESW_ReadsAgainAndGivesUpOnABadState()
         Using device As New DeviceLine("set=1;2;3;4;5;6;7;8;9;10;11;12;13;14;15;16;17;18;19;20")
-            Dim f = Connect001(device)
+            Dim f = Connect001()
             Dim said As String = ""
             Assert.True(Pump(30, Function()
                                      said &= Speech()

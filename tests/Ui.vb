@@ -34,6 +34,29 @@ Public Module Ui
         Return until Is Nothing
     End Function
 
+    ''' <summary>
+    ''' Answers the next modal dialog (the password box, a file dialog) as a person would: types the
+    ''' text into its input field and presses its accept button.
+    ''' </summary>
+    Public Function AnswerDialog(ByVal text As String) As Windows.Forms.Timer
+        Dim t As New Windows.Forms.Timer()
+        t.Interval = 100
+        AddHandler t.Tick, Sub()
+                               Dim d As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)
+                               If d Is Nothing Then Return
+                               t.Dispose()
+                               d.Controls.Cast(Of Control)().First(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList)).Text = text
+                               CType(d.AcceptButton, Button).PerformClick()
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>A person's click or double-click on a control that has no PerformClick.</summary>
+    Public Sub Raise(ByVal c As Control, ByVal onEvent As String)
+        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Closes what a test left open, so that no timer of it runs on into the next test.</summary>
     Public Sub CloseForms()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()

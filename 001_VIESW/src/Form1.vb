@@ -748,7 +748,7 @@ Timer6_exit:
         If TextBox1.Text <> "" Then
 
 
-            value = TextBox1.Text.Split("\")
+            value = TextBox1.Text.Split("\"c, "/"c)
 
             value2 = value(value.Count - 1).Split(".")
             value3 = value2(0).Split("_")
@@ -856,6 +856,7 @@ Timer6_exit:
 
             NameOfThisFile = NameOfThisFile.Replace(Pfad, "")
             NameOfThisFile = NameOfThisFile.Replace("\", "")
+            NameOfThisFile = NameOfThisFile.Replace("/", "")
             NameOfThisFile = NameOfThisFile.Replace(".sav", "")
             SAPI.Speak("Load setup from " + NameOfThisFile)
             name2.Text = NameOfThisFile
@@ -954,6 +955,7 @@ Timer6_exit:
 
         ' Write the file.
         Dim sw As StreamWriter = File.CreateText(DateiNameAll)
+        sw.NewLine = vbCrLf
         sw.WriteLine(name2.Text)
         sw.WriteLine(Innerten1.Text)
         sw.WriteLine(Innerten2.Text)
