@@ -19,6 +19,19 @@ Public Class ConnectTests
         Return f
     End Function
 
+    ' Connects and waits until the program receives and knows the serial number.
+    Friend Shared Function Connect002() As Global.shootingmaster.Form1
+        Dim f = Global.shootingmaster.My.MyProject.Forms.Form1
+        f.Show()
+        f.Timer1.Interval = 20
+        f.Timer2.Interval = 200
+        f.Timer10.Interval = 50
+        f.ComboBox1.Text = "/dev/ttyUSB0"
+        f.Button3.PerformClick()
+        Assert.True(Pump(5, Function() f.RX_data.Enabled AndAlso Not f.Timer2.Enabled), "not connected")
+        Return f
+    End Function
+
     <Fact>
     Public Sub VIESW_ConnectsAndReadsTheDevice()
         Using device As New DeviceLine("serial=VS123456789", "offset=3;-4")
@@ -55,17 +68,10 @@ Public Class ConnectTests
     <Fact>
     Public Sub Shootingmaster_ConnectsAndScoresTheFirstShots()
         Using device As New DeviceLine("serial=VS987654321")
-            Dim f = Global.shootingmaster.My.MyProject.Forms.Form1
-            f.Show()
-            f.Timer1.Interval = 20
-            f.Timer2.Interval = 200
-            f.Timer10.Interval = 50
-            f.ComboBox1.Text = "/dev/ttyUSB0"
-            f.Button3.PerformClick()
+            Dim f = Connect002()
             Assert.Contains("SAPI: VIASS is connected, please wait", Speech())
             Assert.True(device.WaitFor("received: #SMAS\n"))
-            Assert.True(Pump(5, Function() f.RX_data.Enabled))
-            Assert.True(Pump(5, Function() Not f.Timer2.Enabled))
+            Assert.True(device.WaitFor("received: 4004,1"))
             Speech()
             device.Type("shot 0 0")
             Assert.True(Pump(5, Function() f.Result.Text = "10.9"))

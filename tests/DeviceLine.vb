@@ -13,7 +13,7 @@ Public Class DeviceLine
 
     Public Sub New(ParamArray ByVal settings() As String)
         File.Delete(Ende)
-        Socat = Process.Start("socat", "pty,raw,echo=0,link=/dev/ttyUSB0 pty,raw,echo=0,link=" & Ende)
+        Socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=/dev/ttyUSB0 pty,raw,echo=0,link=" & Ende) With {.UseShellExecute = False})
         Pump(5, Function() File.Exists(Ende) And File.Exists("/dev/ttyUSB0"))
         Dim Start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Device.exe") & """ " & Ende & " " & String.Join(" ", settings))
         Start.UseShellExecute = False

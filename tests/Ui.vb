@@ -52,9 +52,9 @@ Public Module Ui
         Return t
     End Function
 
-    ''' <summary>A person's click or double-click on a control that has no PerformClick.</summary>
-    Public Sub Raise(ByVal c As Control, ByVal onEvent As String)
-        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
+    ''' <summary>A person's click, double-click or key on a control that has no PerformClick.</summary>
+    Public Sub Raise(ByVal c As Control, ByVal onEvent As String, Optional ByVal args As EventArgs = Nothing)
+        c.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {If(args, EventArgs.Empty)})
     End Sub
 
     ''' <summary>Closes what a test left open, so that no timer of it runs on into the next test.</summary>
