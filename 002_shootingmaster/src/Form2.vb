@@ -8,8 +8,9 @@ Public Class Form2
 
     Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim Zeilen() As String = System.IO.File.ReadAllLines("configSM.ini")
-        For i = 0 To Math.Min(Zeilen.Length, 7) - 1
-            Felder()(i).Text = Zeilen(i)
+        Dim Feld() As TextBox = Felder()
+        For i = 0 To Math.Min(Zeilen.Length, Feld.Length) - 1
+            Feld(i).Text = Zeilen(i)
         Next
     End Sub
 
