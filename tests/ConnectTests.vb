@@ -1,14 +1,6 @@
 ' Connect and read in both parts, through the device stand-in over the pseudo-terminal.
 Public Class ConnectTests
-    Implements IDisposable
-
-    Public Sub New()
-        ListenToSpeech()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseForms()
-    End Sub
+    Inherits FormTest
 
     Friend Shared Function Connect001() As Global.VIESW.Form1
         Dim f = Global.VIESW.My.MyProject.Forms.Form1

@@ -3,15 +3,10 @@ Imports System.IO
 
 ' Each job of part 002 from its keys and buttons, against the device stand-in.
 Public Class ShootingmasterTests
-    Implements IDisposable
+    Inherits FormTest
 
     Public Sub New()
-        ListenToSpeech()
         File.WriteAllText("configSM.ini", "1" & vbCrLf & "250" & vbCrLf & "50" & vbCrLf & "0" & vbCrLf & "2" & vbCrLf & "10" & vbCrLf & "1" & vbCrLf)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseForms()
     End Sub
 
     Private Shared Sub Shots(ByVal device As DeviceLine, ByVal f As Global.shootingmaster.Form1, ParamArray ByVal lines() As String)

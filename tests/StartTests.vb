@@ -3,15 +3,7 @@ Imports System.IO
 Imports System.IO.Ports
 
 Public Class StartTests
-    Implements IDisposable
-
-    Public Sub New()
-        ListenToSpeech()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseForms()
-    End Sub
+    Inherits FormTest
 
     <Fact>
     Public Sub VIESW_LoadsAndListsTheSerialPorts()

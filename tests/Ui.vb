@@ -64,3 +64,17 @@ Public Module Ui
         Next
     End Sub
 End Module
+
+' What each test class does around each test: listens to the speech stand-in, and closes the forms
+' the test left open.
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected Sub New()
+        ListenToSpeech()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseForms()
+    End Sub
+End Class

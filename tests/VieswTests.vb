@@ -3,15 +3,7 @@ Imports System.IO
 
 ' Each job of part 001 from its button, against the device stand-in.
 Public Class VieswTests
-    Implements IDisposable
-
-    Public Sub New()
-        ListenToSpeech()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseForms()
-    End Sub
+    Inherits FormTest
 
     ' Connects, waits for the first good read and shortens the update's wait as well.
     Private Shared Function Connected() As Global.VIESW.Form1
