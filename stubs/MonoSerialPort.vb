@@ -2,7 +2,8 @@
 ' read the device under Mono as they do on Windows:
 ' - Mono never raises DataReceived (its internal OnDataReceived has no caller). Under Mono this port
 '   watches BytesToRead while it is open and raises DataReceived through that internal method, on its
-'   own thread as the runtime would; where the runtime raises the event itself, it adds nothing.
+'   own thread as the runtime would; where the runtime raises the event itself, it adds nothing. Close
+'   disposes a SerialPort and Open may follow, so the watching goes on for the program's life.
 ' - Mono's ReadExisting waits up to ReadTimeout for data when none is there; the .NET Framework's
 '   returns at once with what has arrived, which may be nothing.
 Imports System.ComponentModel
@@ -12,8 +13,6 @@ Imports System.Threading
 
 Public Class MonoSerialPort
     Inherits SerialPort
-
-    Private stopped As Boolean
 
     Public Sub New(ByVal container As IContainer)
         MyBase.New(container)
@@ -33,7 +32,7 @@ Public Class MonoSerialPort
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         Dim raise As MethodInfo = GetType(SerialPort).GetMethod("OnDataReceived", flags, Nothing, {GetType(SerialDataReceivedEventArgs)}, Nothing)
         Dim args As Object = Activator.CreateInstance(GetType(SerialDataReceivedEventArgs), flags, Nothing, {SerialData.Chars}, Nothing)
-        Do Until stopped
+        Do
             Thread.Sleep(20)
             Try
                 If IsOpen AndAlso BytesToRead > 0 Then raise.Invoke(Me, {args})
@@ -41,10 +40,5 @@ Public Class MonoSerialPort
                 ' The port was closed while it was being read; the next round finds it closed.
             End Try
         Loop
-    End Sub
-
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        stopped = True
-        MyBase.Dispose(disposing)
     End Sub
 End Class
