@@ -26,10 +26,21 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub VIESW_ConnectsAndReadsTheDevice()
-        Using device As New DeviceLine("serial=VS123456789", "offset=3;-4")
-            Dim f = Connect001()
+        ' The device unplugged after the ports were listed: not reported as connected, nothing sent.
+        Dim f = Global.VIESW.My.MyProject.Forms.Form1
+        Using unplugged As New DeviceLine()
+            f.Show()
+        End Using
+        f.ComboBox1.Text = "/dev/ttyUSB0"
+        f.Button1.PerformClick()
+        Assert.Equal("ERROR no connection", f.Label1.Text)
+        Assert.False(f.Timer2.Enabled)
+        ' The setup's last, reserved value is empty: its line ends with a semicolon.
+        Using device As New DeviceLine("serial=VS123456789", "offset=3;-4", "set=50;50;50;50;50;50;50;10;10;0;0;10;100;0;10;10;50;0;")
+            f = Connect001()
             Assert.True(Pump(15, Function() Speech().Contains("SAPI: OK")))
             Assert.Equal("connected on /dev/ttyUSB0", f.Label1.Text)
+            Assert.Single(f.RichTextBox2.Lines, Function(l) l.StartsWith("SET:"))
             Assert.Equal("V1.31", f.t_firmware.Text)
             Assert.Equal("1.02", f.t_bootloader.Text)
             Assert.Equal("VS123456789", f.t_serial.Text)

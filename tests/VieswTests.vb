@@ -121,6 +121,13 @@ Public Class VieswTests
             Dim f = Connected()
             Choose(f, UpdateFile("VIASS_1_02_V1_32.bin", f, "Bootloader: 1.02", "VIASS Version: V1.32"))
             Pump(2, Function() f.Button3.Enabled)
+            ' The device unplugged: the upload is not reported as finished.
+            f.SerialPort1.Close()
+            f.Button3.PerformClick()
+            Assert.DoesNotContain("update is finish", Speech())
+            Assert.EndsWith("ERROR, no connection...", f.RichTextBox2.Text)
+            f.SerialPort1.Open()
+            Assert.True(Pump(15, Function() Speech().Contains("SAPI: OK")), "no good read")
             f.Button3.PerformClick()
             Assert.True(device.WaitFor("received: #&"))
             Assert.Equal({"received: #1", "received: VIASS Version: V1.32", "received: #&"}, device.Printed().Skip(device.Printed().Length - 3))
@@ -178,6 +185,12 @@ Public Class VieswTests
             Assert.Equal("11", f.Innerten1.Text)
             Assert.Equal("-2", f.m_y.Text)
             Assert.Equal("1", f.t_beep.Text)
+            ' From another folder, the profile is the file's name.
+            Dim anderswo As String = Path.Combine(Path.GetTempPath(), "lane_3.sav")
+            File.Copy(datei, anderswo, True)
+            AnswerDialog(anderswo)
+            f.Button16.PerformClick()
+            Assert.Equal("lane_3", f.name2.Text)
         End Using
     End Sub
 

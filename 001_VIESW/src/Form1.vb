@@ -132,6 +132,7 @@ init_error:     'Error
         If (Err.Number = 5) Then              'is evaluated if the selected baud rate is not accepted
 
         End If
+        Exit Sub
 init_exit:      'Leave error handling  
         Timer2.Enabled = True
         Label1.Text = "connected on " + ComboBox1.Text
@@ -165,8 +166,9 @@ init_exit:      'Leave error handling
         HilfsString = BeobachtungsVariable.Substring(Len(BeobachtungsVariable) - 3, 1)
         If (HilfsString = ";") Then
             ReceivedText(BeobachtungsVariable)  'use to function ReceivedText, read value is setting into  BeobachtungsVariable
+        Else
+            ReceivedText(BeobachtungsVariable)
         End If
-        ReceivedText(BeobachtungsVariable)
     End Sub
     Private Sub ReceivedText(ByVal [text] As String) 'ReceivedText 
 
@@ -232,7 +234,7 @@ init_exit:      'Leave error handling
 
     End Sub
     Public Sub laden()
-        On Error Resume Next
+        On Error GoTo laden_error
         Dim tempfile As String = My.Computer.FileSystem.SpecialDirectories.Temp
 
 
@@ -245,7 +247,10 @@ init_exit:      'Leave error handling
 
         RichTextBox2.AppendText(vbCrLf & "Firmware update is finish, VIASs Pro 2 is restarted, please wait")
         SAPI.Speak("Firmware update is finish, VIASs Pro 2 is restarted, please wait")
+        Exit Sub
 
+laden_error:
+        RichTextBox2.AppendText("ERROR, no connection...")
 
     End Sub
     Private Sub RichTextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RichTextBox2.TextChanged
@@ -647,7 +652,7 @@ write_error:
         Label10.Visible = False
 
         GroupBox6.Visible = True
-        If t_setup.Text.Count = 19 Then
+        If t_setup.Text.Split(";").Count = 19 Then
 
             SAPI.Speak("VIASS reading ok")
         Else
@@ -852,7 +857,7 @@ Timer6_exit:
             laden2(OpenFileDialog1.FileName)
             OpenFileDialog1.InitialDirectory = Pfad
             Dim NameOfThisFile As String
-            NameOfThisFile = (OpenFileDialog1.FileName)
+            NameOfThisFile = Path.GetFileName(OpenFileDialog1.FileName)
 
             NameOfThisFile = NameOfThisFile.Replace(Pfad, "")
             NameOfThisFile = NameOfThisFile.Replace("\", "")
