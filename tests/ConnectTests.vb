@@ -73,7 +73,8 @@ Public Class ConnectTests
         Using device As New DeviceLine("serial=VS987654321")
             Dim f = Connect002()
             Assert.Contains("SAPI: VIASS is connected, please wait", Speech())
-            Assert.True(device.WaitFor("received: #SMAS\n"))
+            Assert.True(device.WaitFor("received: #SMAS"))
+            Assert.Contains("received: #SMAS", device.Printed())
             Assert.True(device.WaitFor("received: 4004,1"))
             Speech()
             device.Type("shot 0 0")
@@ -86,6 +87,14 @@ Public Class ConnectTests
             Dim said As String = Speech()
             Assert.Contains("SAPI: shoot 2", said)
             Assert.Contains("SAPI:  on 5 o clock", said)
+            ' Off the centre, a score that rounds to 0.0 (one time in three here) is one result.
+            For i As Integer = 1 To 15
+                Dim n As Integer = CInt(f.shootingnr.Text) + 1
+                device.Type("shot 45 5")
+                Assert.True(Pump(5, Function() f.shootingnr.Text = CStr(n)))
+                Assert.Contains("[" & n & "] 0.", f.Resultlist.Text)
+                Assert.DoesNotContain("[" & n + 1 & "]", f.Resultlist.Text)
+            Next
             f.Close()
         End Using
     End Sub

@@ -57,12 +57,19 @@ Public Class ShootingmasterTests
             f.B_Serie_all.PerformClick()
             Assert.Contains("[1] 10.9", f.Resultlist.Text)
             Assert.Contains("[12] ", f.Resultlist.Text)
+            Assert.Single(f.Resultlist.Lines, Function(l) l.StartsWith("---"))
             Dim alle As Integer = Pixels(f, Color.Green)
             f.B_Serie2.PerformClick()
             Assert.DoesNotContain("[1] ", f.Resultlist.Text)
             Assert.Contains("[11] 0.0", f.Resultlist.Text)
             Assert.Contains("[12] ", f.Resultlist.Text)
             Assert.InRange(Pixels(f, Color.Green), 1, alle - 1)
+            ' Serie 2 is shots 11 to 20: the newest, shot 22, is not drawn.
+            f.B_Serie_all.PerformClick()
+            Shots(device, f, "shot 9 9", "shot 9 9", "shot 9 9", "shot 9 9", "shot 9 9", "shot 9 9", "shot 9 9", "shot 9 9", "shot 9 9", "shot 9 9")
+            f.B_Serie2.PerformClick()
+            Assert.True(Pixels(f, Color.Green) > 0)
+            Assert.Equal(0, Pixels(f, Color.Red))
         End Using
     End Sub
 

@@ -221,7 +221,7 @@ ErrorHandler:
             SerialPort1.Write("4002,1" & Chr(13)) 'V1
         End If
         If VIASS_Version.Text = "V2" Then
-            SerialPort1.Write("#SMAS\n") 'V2
+            SerialPort1.Write("#SMAS" & vbLf) 'V2
         End If
     End Sub
     Public Function ReceiveSerialData() As String
@@ -301,6 +301,7 @@ Fehler:
         SerialPort1.Close()
 
         Application.Exit()
+        Exit Sub
 
 Weiter:
         zoom = 10
@@ -407,6 +408,7 @@ Weiter:
         Dim Brush As New SolidBrush(Color.Black)
         Kr = CInt(Kr * zoom)
         g.FillEllipse(Brush, Sx - Kr, Sy - Kr, Kr * 2, Kr * 2)
+        Brush.Dispose()
     End Sub
     Sub fkreis2(ByVal Kr)
         Dim Brush2 As New SolidBrush(Color.Gray)

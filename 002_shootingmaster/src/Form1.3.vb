@@ -170,7 +170,7 @@ Partial Public Class Form1
             startseq = startseq + 1
             If startseq = DD2 Then
                 If VIASS_Version.Text = "V1" Then SerialPort1.Write("4002,1" & Chr(13))
-                If VIASS_Version.Text = "V2" Then SerialPort1.Write("#SMAS\n")
+                If VIASS_Version.Text = "V2" Then SerialPort1.Write("#SMAS" & vbLf)
             End If
             ' Reception is enabled only while Label2 reads "connected"; ComboBox1_Click sets it to
             ' "disconnect".
@@ -267,11 +267,12 @@ Partial Public Class Form1
         Dim y2 As Integer
         Dim zi As Integer
 
-        ' Only zoom 1 to 3 set a font size and positions; for any other zoom, grice, Sx, y1 and y2
-        ' stay 0.
+        ' Only zoom 1 to 3 set a font size and positions; for any other zoom no numbers are
+        ' written.
         If zoom = 1 Then grice = 8
         If zoom = 2 Then grice = 12
         If zoom = 3 Then grice = 18
+        If grice = 0 Then Exit Sub
 
 
         If zoom = 3 Then
@@ -338,6 +339,9 @@ Partial Public Class Form1
         strFormat.Alignment = StringAlignment.Center
 
         g.DrawString(MeinString, Schrift, Brush, rectF, strFormat)
+        Schrift.Dispose()
+        Brush.Dispose()
+        strFormat.Dispose()
 
         '------------------------------------------------------------------
         PictureBox1.Refresh()
@@ -368,6 +372,7 @@ Partial Public Class Form1
             DiePunkte = New Point() {D1, D2}
             Dim p1 As New Pen(Color.LightGreen, LineW)
             g.DrawLines(p1, DiePunkte)
+            p1.Dispose()
         Next i
 L0:
         PictureBox1.Refresh()
@@ -500,7 +505,7 @@ L0:
             Label8.Text = P_O
         End If
 
-        If vwinkel >= 20 And vwinkel <= 50 Then
+        If vwinkel >= 10 And vwinkel <= 50 Then
             SAPI.Speak(" - on 1 o clock")
             Label8.Text = P_RO
         End If
@@ -520,7 +525,7 @@ L0:
             Label8.Text = P_RU
         End If
 
-        If vwinkel >= 130 And vwinkel <= 160 Then
+        If vwinkel >= 130 And vwinkel <= 170 Then
             SAPI.Speak(" - on 5 o clock")
             Label8.Text = P_RU
         End If
@@ -536,7 +541,7 @@ L0:
             Label8.Text = P_LU
         End If
 
-        If vwinkel >= 220 And vwinkel <= 250 Then
+        If vwinkel >= 220 And vwinkel <= 260 Then
             SAPI.Speak(" - on 8 o clock")
             Label8.Text = P_LU
         End If

@@ -151,6 +151,10 @@ Partial Public Class Form1
         End If
 
         If Label10.Text <> "" Then g.DrawString("DEL shoot nr: " + Label10.Text.ToString, Schriftart4, Brushes.Black, 50, 130)
+        Schriftart.Dispose()
+        Schriftart1.Dispose()
+        Schriftart2.Dispose()
+        Schriftart4.Dispose()
         ' Clears the print label and redraws the screen target after the page.
         StringToDraw = ""
         Scheibe()
@@ -338,10 +342,10 @@ Partial Public Class Form1
     ''''''''''''''''''''Schusslage
     Sub Schussspeichern(ByVal test3 As Double)
 
-        schussx(ischuss) = p1
-        schussy(ischuss) = p2
         ' The shot counter wraps to 0 after 499.
         If ischuss = 499 Then ischuss = 0
+        schussx(ischuss) = p1
+        schussy(ischuss) = p2
         Schussergebnis(ischuss) = test3
         schusserg(ischuss) = test3
         Endergebnis = Endergebnis + test3

@@ -283,6 +283,7 @@ Partial Public Class Form1
             Dim pen As New Pen(Color.LightGreen, LineW)
 
             g.DrawLines(pen, CirclePoints)
+            pen.Dispose()
             PictureBox1.Refresh()
 
             lastposx = bx
@@ -402,6 +403,7 @@ Partial Public Class Form1
 
             Dim pen As New Pen(Color.LightGreen, LineW)
             g.DrawLines(pen, CirclePoints)
+            pen.Dispose()
             PictureBox1.Refresh()
 
 
@@ -437,6 +439,7 @@ Partial Public Class Form1
         Dim y4 As Integer = offY - rduer
         Rundx = rduer * 2
         g.FillEllipse(Yellowbrush, x4, y4, Rundx, Rundx)
+        Yellowbrush.Dispose()
 
 
         '######################
@@ -571,13 +574,14 @@ Partial Public Class Form1
 
     Sub F_Schuss()
         ' Starts a new view when the total shot count is the first shot of a group: 1, 6, 11...
-        ' for 5 shots, and 1, 11, 21... for 10. It tests the total count, not the shot being
-        ' drawn.
+        ' for 5 shots, and 1, 11, 21... for 10, running to shot 60. It tests the total count, not
+        ' the shot being drawn.
         If ComboBox2.Text = "5 shoot" Then
             Dim I As Integer
             For I = 1 To 60 Step 5
                 If global_shoot.Count = I Then ''<<,-32,-7,p,p,1,
                     global_serie_von = I
+                    global_serie_bis = 60
 
                     Scheibe_clear()
                     Scheibe()
@@ -591,6 +595,7 @@ Partial Public Class Form1
             For I = 1 To 60 Step 10
                 If global_shoot.Count = I Then ''<<,-32,-7,p,p,1,
                     global_serie_von = I
+                    global_serie_bis = 60
 
                     Scheibe_clear()
                     Scheibe()
@@ -602,8 +607,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Redraws the target and all stored shots from global_shoot. Only shots numbered
-    ''' global_serie_von up to global_serie_von + global_serie_bis - 1 are drawn; for example, 1 and
-    ''' 10 draw shots 1 to 10.
+    ''' global_serie_von up to global_serie_bis are drawn; for example, 11 and 20 draw shots 11 to 20.
     ''' </summary>
     Sub ball()
 
@@ -663,7 +667,7 @@ Partial Public Class Form1
 
             'check if ball have to be refresch and repaint or not
 
-            If global_ball_i >= global_serie_von And global_ball_i < (global_serie_von + global_serie_bis) Then
+            If global_ball_i >= global_serie_von And global_ball_i <= global_serie_bis Then
 
 
                 ' The newest shot is filled red, and earlier ones green with a blue outline.
@@ -677,6 +681,9 @@ Partial Public Class Form1
 
             End If
         Next
+        title.Dispose()
+        mila.Dispose()
+        milb.Dispose()
 
 
         PictureBox1.Refresh()
@@ -688,8 +695,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Lists results global_serie_von to global_serie_bis. The list index is zero-based, so shot n
-    ''' is global_L_res_list(n - 1). Numbers past the stored results add no line because the failing
-    ''' statement is skipped.
+    ''' is global_L_res_list(n - 1). The list stops at the last stored result.
     ''' </summary>
     Private Sub RLANZ()
         On Error Resume Next
@@ -697,7 +703,7 @@ Partial Public Class Form1
         Dim ai As Integer
 
         Resultlist.Clear()
-        For ai = global_serie_von - 1 To (global_serie_bis - 1)
+        For ai = global_serie_von - 1 To (Math.Min(global_serie_bis, global_L_res_list.Count) - 1)
             Resultlist.Text += "[" & ai + 1 & "] " & global_L_res_list(ai) & vbNewLine
             ' ischuss ends as the last listed number.
             ischuss = ai + 1

@@ -88,7 +88,7 @@ Partial Public Class Form1
 
             Else
 
-                If CDbl(global_result_value) >= 0 Then
+                If CDbl(global_result_value) > 0 Then
 
 
                     global_L_res_list.Add(global_result_value)

@@ -74,7 +74,7 @@ Module Device
     End Sub
 
     ' Collects what the program sends. Commands that end with CR or LF, and "#;x;&", are taken at once;
-    ' those with no end mark (#2,..., #3,..., #SMAS\n) when the line has been quiet for 100 ms.
+    ' those with no end mark (#2,..., #3,...) when the line has been quiet for 100 ms.
     Sub Lesen()
         Dim Puffer As String = ""
         Dim Ruhe As Integer = 0
