@@ -192,7 +192,7 @@ ErrorHandler:
 
         ' Error 57 leaves the port closed. Error 5 still names the port in the label, and startpc
         ' counts such errors up to 5. Once startpc is above 0, the no-connection messages are no
-        ' longer spoken.
+        ' longer spoken. Any other error shows no connection in the label.
         If Err.Number = 57 Then
             Label2.Text = "ERROR no connection"
             If startpc = 0 Then
@@ -209,7 +209,7 @@ ErrorHandler:
             End If
 
         Else
-
+            Label2.Text = "ERROR no connection"
         End If
 
     End Sub
