@@ -218,7 +218,7 @@ ErrorHandler:
 
         If VIASS_Version.Text = "V1" Then
 
-            SerialPort1.Write("4002,1" & Chr(13)) 'V1
+            SerialPort1.Write("4002,1" & vbCr) 'V1
         End If
         If VIASS_Version.Text = "V2" Then
             SerialPort1.Write("#SMAS" & vbLf) 'V2

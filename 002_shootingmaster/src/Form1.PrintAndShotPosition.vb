@@ -406,11 +406,11 @@ Partial Public Class Form1
             ' cosine, e.g. val = 90, hlen = 40 puts the point 40 right of centre. For angles over
             ' 180 sine is negative, and negating inside Int makes the offset round toward the
             ' centre, as in the upper branch.
-            arr(0) = realxy1 + Int(hlen * Math.Sin(3.141592653589793 * val / 180))
-            arr(1) = realxy2 - Int(hlen * Math.Cos(3.141592653589793 * val / 180))
+            arr(0) = realxy1 + Int(hlen * Math.Sin(Math.PI * val / 180))
+            arr(1) = realxy2 - Int(hlen * Math.Cos(Math.PI * val / 180))
         Else
-            arr(0) = realxy1 - Int(hlen * -Math.Sin(3.141592653589793 * val / 180))
-            arr(1) = realxy2 - Int(hlen * Math.Cos(3.141592653589793 * val / 180))
+            arr(0) = realxy1 - Int(hlen * -Math.Sin(Math.PI * val / 180))
+            arr(1) = realxy2 - Int(hlen * Math.Cos(Math.PI * val / 180))
         End If
         'daten holen
         vwinkel = val
@@ -448,7 +448,7 @@ Partial Public Class Form1
         ax = kx
         ay = ky
 
-        mnx = (180 / 3.141592653589793)
+        mnx = 180 / Math.PI
         ' Atan alone only gives -90..90 degrees, so the sektor code below picks the quadrant. With
         ' ay = 0 the division gives ±infinity (±90°), or NaN when ax is 0 too.
         aw = Math.Atan(ax / ay) * mnx

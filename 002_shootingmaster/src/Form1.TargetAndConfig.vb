@@ -169,7 +169,7 @@ Partial Public Class Form1
         If startseq < 25 Then
             startseq = startseq + 1
             If startseq = DD2 Then
-                If VIASS_Version.Text = "V1" Then SerialPort1.Write("4002,1" & Chr(13))
+                If VIASS_Version.Text = "V1" Then SerialPort1.Write("4002,1" & vbCr)
                 If VIASS_Version.Text = "V2" Then SerialPort1.Write("#SMAS" & vbLf)
             End If
             ' Reception is enabled only while Label2 reads "connected"; ComboBox1_Click sets it to
@@ -390,7 +390,7 @@ L0:
             ' The request is resent on every tick until a serial number is known; after that the
             ' timer turns itself off.
             If Seriennummer = "" Then
-                If comstartok = 1 Then SerialPort1.Write("4004,1" & Chr(13))
+                If comstartok = 1 Then SerialPort1.Write("4004,1" & vbCr)
             Else
                 Timer2.Enabled = False
             End If
@@ -429,7 +429,7 @@ L0:
         Dim Zeile(100)
         ' Lines are split on CR only, so with CRLF line ends every field after the first starts
         ' with LF. CInt tolerates that leading whitespace.
-        For Each Z As String In System.IO.File.ReadAllText("configSM.ini").Split(Chr(13))
+        For Each Z As String In System.IO.File.ReadAllText("configSM.ini").Split(vbCr)
             ' Zeile holds 101 lines; any further line raises an error that Resume Next passes
             ' over.
             Zeile(i) = Z

@@ -1,8 +1,6 @@
 Imports System.IO.Ports
 Imports System.Threading
 Imports System.Runtime.InteropServices
-Imports shootingmaster.VIASSClass
-Imports shootingmaster.Klasse_Linie
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form1
