@@ -9,7 +9,6 @@ Public Class Form1
     Private EncryptionKey As String = "<encryption-key>"
 
     Public Function Encrypt(ByVal clearText As String) As String
-        Dim EncryptionKey As String = (Me.EncryptionKey)
         Dim clearBytes As Byte() = Encoding.Unicode.GetBytes(clearText)
         Using encryptor As Aes = Aes.Create()
             Dim pdb As Rfc2898DeriveBytes = New Rfc2898DeriveBytes(EncryptionKey, New Byte() {&H0, &H0, &H0, &H0, _
@@ -30,7 +29,6 @@ Public Class Form1
 
 
     Public Function Decrypt(ByVal cipherText As String) As String
-        Dim EncryptionKey As String = (Me.EncryptionKey)
         Dim cipherBytes As Byte() = Convert.FromBase64String(cipherText)
         Using encryptor As Aes = Aes.Create()
             Dim pdb As Rfc2898DeriveBytes = New Rfc2898DeriveBytes(EncryptionKey, New Byte() {&H0, &H0, &H0, &H0, _
@@ -84,7 +82,6 @@ Public Class Form1
         myPort = IO.Ports.SerialPort.GetPortNames()        'Get Portnames
         ComboBox1.Items.AddRange(myPort)
         anzcom = UBound(myPort)
-        anzcom = UBound(myPort)
 
         ComboBox1.Text = myPort(0)
 
@@ -115,7 +112,7 @@ Form1_Exit:
 
         On Error GoTo init_error  'Declaration of error handling entry
         SerialPort1.PortName = ComboBox1.Text    'PortName is set to the selected of the Combobox
-        SerialPort1.BaudRate = ("115200")      'The selected baud rate is set
+        SerialPort1.BaudRate = 115200      'The selected baud rate is set
         SerialPort1.ReadTimeout = 5000            'ReadTimeout is set to 5 seconds
         SerialPort1.Open()                        'The connection will be opened
 
@@ -160,22 +157,16 @@ init_exit:      'Leave error handling
         On Error Resume Next  'In case of error the program will continue
 
         Dim BeobachtungsVariable As String 'Variable as string 
-        Dim HilfsString As String
         BeobachtungsVariable = SerialPort1.ReadExisting 'read data from serial port in variable BeobachtungsVariable 
 
-        HilfsString = BeobachtungsVariable.Substring(Len(BeobachtungsVariable) - 3, 1)
-        If (HilfsString = ";") Then
-            ReceivedText(BeobachtungsVariable)  'use to function ReceivedText, read value is setting into  BeobachtungsVariable
-        Else
-            ReceivedText(BeobachtungsVariable)
-        End If
+        ReceivedText(BeobachtungsVariable)  'use to function ReceivedText, read value is setting into  BeobachtungsVariable
     End Sub
     Private Sub ReceivedText(ByVal [text] As String) 'ReceivedText 
 
         If RichTextBox2.InvokeRequired Then
             ' Es wird zurück in die GUI (RichTextBox2) geschrieben
             Dim x As New SetTextCallback(AddressOf ReceivedText)
-            Me.Invoke(x, New Object() {([text])})         'Rückgabe der Variablen
+            Me.Invoke(x, New Object() {[text]})         'Rückgabe der Variablen
         Else
 
             On Error Resume Next                                ' Fall bei Error fortfahren
@@ -188,7 +179,7 @@ init_exit:      'Leave error handling
                 RichTextBox2.Clear()
 
             Else
-                RichTextBox2.Text &= ([text])                       ' Anzeige in RichTextBox..
+                RichTextBox2.Text &= [text]                       ' Anzeige in RichTextBox..
             End If
         End If
 
@@ -431,32 +422,32 @@ write_error:
     End Function
 
     Private Sub value_füllen()
-        Dim value(100) As String
+        Dim value() As String
         value = t_offset.Text.Split(";")
 
         m_x.Text = Mid(value(0), 2, value(0).Length)
-        m_y.Text = (value(1))
+        m_y.Text = value(1)
 
         value = t_setup.Text.Split(";")
         Innerten1.Text = Mid(value(0), 2, value(0).Length)
-        Innerten2.Text = (value(1))
-        Innerten3.Text = (value(2))
-        Innerten4.Text = (value(3))
-        BasicTone.Text = (value(4))
-        CenterTone.Text = (value(5))
-        MICSensitive.Text = (value(6))
-        inclination1.Text = (value(7))
-        inclination2.Text = (value(8))
-        angle1.Text = (value(9))
-        angle2.Text = (value(10))
-        TonStep.Text = (value(11))
-        t_exposure.Text = (value(12))
-        tiltsensor.Text = (value(13))
+        Innerten2.Text = value(1)
+        Innerten3.Text = value(2)
+        Innerten4.Text = value(3)
+        BasicTone.Text = value(4)
+        CenterTone.Text = value(5)
+        MICSensitive.Text = value(6)
+        inclination1.Text = value(7)
+        inclination2.Text = value(8)
+        angle1.Text = value(9)
+        angle2.Text = value(10)
+        TonStep.Text = value(11)
+        t_exposure.Text = value(12)
+        tiltsensor.Text = value(13)
         c_tilt.CheckState = Int(value(13))
-        t_pixels_threshold.Text = (value(14))
-        t_area_threshold.Text = (value(15))
-        t_size.Text = (value(16))
-        t_beep.Text = (value(17))
+        t_pixels_threshold.Text = value(14)
+        t_area_threshold.Text = value(15)
+        t_size.Text = value(16)
+        t_beep.Text = value(17)
 
         c_beep.CheckState = Int(value(17))
         If t_pixels_threshold.Text = "0" And t_area_threshold.Text = "0" And t_size.Text = "0" Then
@@ -528,8 +519,8 @@ write_error:
     End Sub
 
     Private Sub einfüllen()
-        Dim value(10) As String
-        Dim value2(50) As String
+        Dim value() As String
+        Dim value2() As String
         nok = 0
 
         For i = 0 To RichTextBox2.Lines.Count - 1
@@ -678,9 +669,8 @@ res_error:
         RichTextBox3.Clear()
 
         If TextBox1.Text <> "" Then
-            Me.Name = File.ReadAllText(TextBox1.Text)
-            Dim Zeilen() As String = Me.Name.Split(vbCr)
-            RichTextBox3.Text = Decrypt((Zeilen(0)))
+            Dim Zeilen() As String = File.ReadAllText(TextBox1.Text).Split(vbCr)
+            RichTextBox3.Text = Decrypt(Zeilen(0))
         End If
 
     End Sub
@@ -711,7 +701,7 @@ res_error:
             einfüllen()
 
         End If
-        ProgressBar1.Value = (ti)
+        ProgressBar1.Value = ti
         GoTo Timer6_exit
 
 Timer6_error:
@@ -734,9 +724,8 @@ Timer6_exit:
     Private Sub fülle_firmware()
         RichTextBox3.Clear()
         If TextBox1.Text <> "" Then
-            Me.Name = File.ReadAllText(TextBox1.Text)
-            Dim Zeilen() As String = Me.Name.Split(vbCr)
-            RichTextBox3.Text = Decrypt((Zeilen(1)))
+            Dim Zeilen() As String = File.ReadAllText(TextBox1.Text).Split(vbCr)
+            RichTextBox3.Text = Decrypt(Zeilen(1))
         End If
     End Sub
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
@@ -934,9 +923,6 @@ Timer6_exit:
     End Sub
     Public Sub save_as()
         Dim temp As Object
-        Dim valuestring As String = "Enter a file name"
-        Dim title As String = "Save value"
-        Dim smac = "shooter name"
 
 
         If name2.Text = "" Then
@@ -956,7 +942,7 @@ Timer6_exit:
 
 
         Dim DateiName As String = My.Application.Info.DirectoryPath
-        Dim DateiNameAll As String = DateiName + "\" + (name2.Text) + ".sav"
+        Dim DateiNameAll As String = DateiName + "\" + name2.Text + ".sav"
 
         ' Write the file.
         Dim sw As StreamWriter = File.CreateText(DateiNameAll)
