@@ -44,7 +44,7 @@ Partial Public Class Form1
             ' drops below 5.
             If zoom > 5 Then
                 SAPI.Speak("Zoom minus")
-                zoom = (zoom - 5)
+                zoom = zoom - 5
                 Scheibe_clear()
                 Scheibe()
                 ball()
@@ -97,7 +97,7 @@ Partial Public Class Form1
     Private Sub SP_lastshoot()
         Dim point, resultText As String
 
-        resultText = Convert.ToString(Me.Result.Text)
+        resultText = Result.Text
         ' The text is converted to a number for this comparison, so a result of 0 is still spoken,
         ' unlike series and total, which must be above 0.
         If resultText >= 0 Then
@@ -150,7 +150,7 @@ Partial Public Class Form1
     End Sub
     Private Sub SP_Total()
         Dim Serieres, point As String
-        Serieres = Convert.ToString(Me.Label4.Text)
+        Serieres = Label4.Text
         ' Label4 starts at "0.0", so nothing is spoken until a score is added.
         If Serieres > 0 Then
             point = Serieres.Replace(",", " point ")
@@ -234,7 +234,7 @@ ErrorHandler:
                 Raw = SerialPort1.ReadExisting()
                 If Raw Is Nothing Then
 
-                    Return ("no-data" & vbCrLf)
+                    Return "no-data" & vbCrLf
                 Else
                     Return Raw
                 End If
@@ -330,7 +330,7 @@ Weiter:
 
     Sub neupos()
 
-        Dim FRA As Object, j1 As Integer
+        Dim ButtonColumnLeft As Integer, j1 As Integer
 
         Dim komp As Integer
         ' Shifts the right-hand column 100 pixels to the left.
@@ -342,7 +342,7 @@ Weiter:
 
         Resultlist.Left = PictureBox1.Width + 70 + komp
         Resultlist.Height = PictureBox1.Height - 400
-        PictureBox1.Height = (Me.Size.Height - 200)
+        PictureBox1.Height = Me.Size.Height - 200
         Label3.Left = PictureBox1.Width + 70 + komp
 
         Label3.Top = Resultlist.Top + Resultlist.Height + 20
@@ -360,23 +360,23 @@ Weiter:
         Label10.Left = Result.Left + komp + 100
 
         ' Shared left edge for the button column.
-        FRA = (Resultlist.Left + Resultlist.Width + 50)
-        ComboBox2.Left = FRA
-        Button1.Left = FRA
-        Button2.Left = FRA
-        Button4.Left = FRA
-        Button10.Left = FRA
-        Button11.Left = FRA
-        Button12.Left = FRA
-        Button6.Left = FRA
-        Button7.Left = FRA
-        Button8.Left = FRA
-        Button9.Left = FRA
-        Button14.Left = FRA
-        Button13.Left = FRA
-        Button15.Left = FRA
-        Button17.Left = FRA
-        PictureBox2.Left = FRA + 300
+        ButtonColumnLeft = Resultlist.Left + Resultlist.Width + 50
+        ComboBox2.Left = ButtonColumnLeft
+        Button1.Left = ButtonColumnLeft
+        Button2.Left = ButtonColumnLeft
+        Button4.Left = ButtonColumnLeft
+        Button10.Left = ButtonColumnLeft
+        Button11.Left = ButtonColumnLeft
+        Button12.Left = ButtonColumnLeft
+        Button6.Left = ButtonColumnLeft
+        Button7.Left = ButtonColumnLeft
+        Button8.Left = ButtonColumnLeft
+        Button9.Left = ButtonColumnLeft
+        Button14.Left = ButtonColumnLeft
+        Button13.Left = ButtonColumnLeft
+        Button15.Left = ButtonColumnLeft
+        Button17.Left = ButtonColumnLeft
+        PictureBox2.Left = ButtonColumnLeft + 300
 
         PictureBox2.Top = Button17.Top - 200
 
@@ -411,7 +411,6 @@ Weiter:
         Brush.Dispose()
     End Sub
     Sub fkreis2(ByVal Kr)
-        Dim Brush2 As New SolidBrush(Color.Gray)
         Kr = CInt(Kr * zoom)
 
     End Sub

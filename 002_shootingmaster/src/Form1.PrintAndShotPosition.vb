@@ -150,7 +150,7 @@ Partial Public Class Form1
             g.DrawString("Total score", Schriftart1, Brushes.Black, 50, 100)
         End If
 
-        If Label10.Text <> "" Then g.DrawString("DEL shoot nr: " + Label10.Text.ToString, Schriftart4, Brushes.Black, 50, 130)
+        If Label10.Text <> "" Then g.DrawString("DEL shoot nr: " + Label10.Text, Schriftart4, Brushes.Black, 50, 130)
         Schriftart.Dispose()
         Schriftart1.Dispose()
         Schriftart2.Dispose()
@@ -248,7 +248,6 @@ Partial Public Class Form1
     Sub LG_Anzeige(ByVal Ashoot As Integer, ByVal v As Double, ByVal LGx As Integer, ByVal LGy As Integer)
         Dim onlyInTwoDecimals As Double
         Dim i As Integer
-        Dim Zufall As New Random
         Logbox1.Text += Ashoot & ":" & v & " " & LGx & "/" & LGy & vbCrLf
         ' Must run before the score is set: msCoord sets p1/p2 for Schussspeichern and LG10 for
         ' the override below.
@@ -299,7 +298,6 @@ Partial Public Class Form1
     Sub LP_Anzeige(ByVal Ashoot As Integer, ByVal v As Double, ByVal LGx As Integer, ByVal LGy As Integer)
         Dim onlyInTwoDecimals As Double
         Dim i As Integer
-        Dim Zufall As New Random
         Logbox1.Text += Ashoot & ":" & v & " " & LGx & "/" & LGy & vbCrLf
 
         APunkt()
@@ -340,15 +338,15 @@ Partial Public Class Form1
     End Sub
     '''''''''''''''''''''End Light Point Anzeige ''''''''''''''''''''''''''''''''''''''''''''''''
     ''''''''''''''''''''Schusslage
-    Sub Schussspeichern(ByVal test3 As Double)
+    Sub Schussspeichern(ByVal Schusswert As Double)
 
         ' The shot counter wraps to 0 after 499.
         If ischuss = 499 Then ischuss = 0
         schussx(ischuss) = p1
         schussy(ischuss) = p2
-        Schussergebnis(ischuss) = test3
-        schusserg(ischuss) = test3
-        Endergebnis = Endergebnis + test3
+        Schussergebnis(ischuss) = Schusswert
+        schusserg(ischuss) = Schusswert
+        Endergebnis = Endergebnis + Schusswert
 
         Label4.Text = Endergebnis
         Label4.Text = Label4.Text.Replace(",", ".")
@@ -358,12 +356,12 @@ Partial Public Class Form1
 
         ' Only counters 1..60 go into the six series; other counters count only toward
         ' Endergebnis.
-        If ischuss > 0 And ischuss < 11 Then Serie1 = Serie1 + test3
-        If ischuss > 10 And ischuss < 21 Then Serie2 = Serie2 + test3
-        If ischuss > 20 And ischuss < 31 Then Serie3 = Serie3 + test3
-        If ischuss > 30 And ischuss < 41 Then Serie4 = Serie4 + test3
-        If ischuss > 40 And ischuss < 51 Then Serie5 = Serie5 + test3
-        If ischuss > 50 And ischuss < 61 Then Serie6 = Serie6 + test3
+        If ischuss > 0 And ischuss < 11 Then Serie1 = Serie1 + Schusswert
+        If ischuss > 10 And ischuss < 21 Then Serie2 = Serie2 + Schusswert
+        If ischuss > 20 And ischuss < 31 Then Serie3 = Serie3 + Schusswert
+        If ischuss > 30 And ischuss < 41 Then Serie4 = Serie4 + Schusswert
+        If ischuss > 40 And ischuss < 51 Then Serie5 = Serie5 + Schusswert
+        If ischuss > 50 And ischuss < 61 Then Serie6 = Serie6 + Schusswert
         ' Runs before the caller adds this shot's result, so the line appears above the first shot
         ' of each new series.
         If ischuss = 11 Or ischuss = 21 Or ischuss = 31 Or ischuss = 41 Or ischuss = 51 Or ischuss = 61 Then
@@ -452,7 +450,7 @@ Partial Public Class Form1
         ' Atan alone only gives -90..90 degrees, so the sektor code below picks the quadrant. With
         ' ay = 0 the division gives ±infinity (±90°), or NaN when ax is 0 too.
         aw = Math.Atan(ax / ay) * mnx
-        mnv = (Math.Sqrt(ax ^ 2 + ay ^ 2))
+        mnv = Math.Sqrt(ax ^ 2 + ay ^ 2)
         Dim xa As Double
         If Targetcheck = 1 Then
             mnv = mnv * zoom + Muni / 2 - 20

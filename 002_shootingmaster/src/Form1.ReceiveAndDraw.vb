@@ -130,17 +130,17 @@ Partial Public Class Form1
     Private Sub RX_data_Tick(sender As Object, e As EventArgs) Handles RX_data.Tick
         Dim bx As Integer
         Dim by As Integer
-        Dim Result2() As String
-        Dim Result() As String
-        Dim Viass_Version_Lenght As Integer
+        Dim Fields() As String
+        Dim Records() As String
+        Dim RecordFieldCount As Integer
 
         ' Fields expected per record: 9 for V1, 10 for V2. With any other version text it stays 0
         ' and no record matches.
         If VIASS_Version.Text = "V1" Then
-            Viass_Version_Lenght = 9
+            RecordFieldCount = 9
         End If
         If VIASS_Version.Text = "V2" Then
-            Viass_Version_Lenght = 10
+            RecordFieldCount = 10
         End If
 
         ' While Timer10 runs, no new serial data is read and the shot and delete branches below
@@ -150,9 +150,9 @@ Partial Public Class Form1
         End If
 
 
-        Dim CirclePoints() As Point
-        Dim x2 As Point
-        Dim y2 As Point
+        Dim LinePoints() As Point
+        Dim FromPoint As Point
+        Dim ToPoint As Point
         ' From here on, a failing conversion such as a non-numeric field skips that statement and
         ' processing continues.
         On Error Resume Next
@@ -160,27 +160,27 @@ Partial Public Class Form1
             L1 = 0
         End If
         ' Zerlegen in Befehl und data werte
-        Result = RxData.Split("<")
+        Records = RxData.Split("<")
 
         Dim ix As Integer
-        For ix = 0 To Result.Count - 1
-            Result2 = Result(ix).Split(",")
+        For ix = 0 To Records.Count - 1
+            Fields = Records(ix).Split(",")
 
 
-            If Result2(0) = ">" And Result2.Count = Viass_Version_Lenght And global_RX_delay = 0 And Timer10.Enabled = False Then
+            If Fields(0) = ">" And Fields.Count = RecordFieldCount And global_RX_delay = 0 And Timer10.Enabled = False Then
 
                 ' Field 5 equal to "1" marks a completed shot; any other value is a live aiming
                 ' position.
-                If Result2(5) = "1" Then
+                If Fields(5) = "1" Then
                     ' While global_RX_delay is 1, no further shot is taken here.
                     global_RX_delay = 1
-                    TB_P1.Text = Result2(0)
-                    TB_P2.Text = Result2(1)
-                    TB_P3.Text = Result2(2)
-                    TB_P4.Text = Result2(3)
-                    TB_P5.Text = Result2(4)
-                    TB_P6.Text = Result2(5)
-                    TB_P7.Text = Result2(6)
+                    TB_P1.Text = Fields(0)
+                    TB_P2.Text = Fields(1)
+                    TB_P3.Text = Fields(2)
+                    TB_P4.Text = Fields(3)
+                    TB_P5.Text = Fields(4)
+                    TB_P6.Text = Fields(5)
+                    TB_P7.Text = Fields(6)
                     TextBox2.Text = "shoot"
                     lastlinie = L1
                     L1 = 0
@@ -189,10 +189,10 @@ Partial Public Class Form1
 
                 Else
 
-                global_b_x2 = Result2(1)
-                global_b_y2 = Result2(2)
-                global_d_mp_x = Result2(3)
-                global_d_mp_y = Result2(4)
+                global_b_x2 = Fields(1)
+                global_b_y2 = Fields(2)
+                global_d_mp_x = Fields(3)
+                global_d_mp_y = Fields(4)
                 berechne_p()
                 global_bullet = bullet * zoom
 
@@ -202,39 +202,39 @@ Partial Public Class Form1
 
             ' Commands are compared with their trailing line break because the split leaves it
             ' attached to the last field.
-            If Result2(0) = "DL" & vbNewLine And Timer10.Enabled = False Then
+            If Fields(0) = "DL" & vbNewLine And Timer10.Enabled = False Then
                 deletelastshoot()
                 Timer10.Enabled = True
             End If
 
-            If Result2(0) = "#9" Or Result2(0) = "F3" & vbNewLine Then
-                Result2(0) = ""
+            If Fields(0) = "#9" Or Fields(0) = "F3" & vbNewLine Then
+                Fields(0) = ""
                 clearall()
                 SAPI.Speak("clear all - Start")
                 Scheibe()
             End If
 
-            If Result2(0) = "#8" Or Result2(0) = "F2" & vbNewLine Then
-                Result2(0) = ""
+            If Fields(0) = "#8" Or Fields(0) = "F2" & vbNewLine Then
+                Fields(0) = ""
                 SP_lastshoot()
                 SP_Serien()
                 SP_Total()
             End If
 
-            If Result2(0) = "4004" Then
-                Seriennummer = Result2(1).Split(vbCr)(0)
+            If Fields(0) = "4004" Then
+                Seriennummer = Fields(1).Split(vbCr)(0)
             End If
 
         Next
 
 
-        Dim involt As String
+        Dim shotRecord As String
         ' A captured shot is stored as ">,x,y,flagx,flagy,1", the field order ball() reads back by
         ' index 1 to 5.
         If TB_P1.Text = ">" And TB_P6.Text = "1" Then
-            involt = TB_P1.Text & "," & TB_P2.Text & "," & TB_P3.Text & "," & TB_P4.Text & "," & TB_P5.Text & "," & TB_P6.Text
+            shotRecord = TB_P1.Text & "," & TB_P2.Text & "," & TB_P3.Text & "," & TB_P4.Text & "," & TB_P5.Text & "," & TB_P6.Text
 
-            global_shoot.Add(involt)
+            global_shoot.Add(shotRecord)
             ' Setting the flag to "0" keeps the same shot from being stored again on the next
             ' tick.
             TB_P6.Text = "0"
@@ -247,7 +247,7 @@ Partial Public Class Form1
 
         '###################### Schuss #################################
 
-        If Result2(0) = ">" And Tracking = 1 And Result2.Count = Viass_Version_Lenght Then 'Linien Tracking on? alle punkte werden verbunden
+        If Fields(0) = ">" And Tracking = 1 And Fields.Count = RecordFieldCount Then 'Linien Tracking on? alle punkte werden verbunden
 
             ' bx and by are computed only for Targetcheck 2; otherwise they keep their initial 0.
             If Targetcheck = 2 Then
@@ -256,11 +256,11 @@ Partial Public Class Form1
                 by = global_y - global_bullet
             End If
 
-            x2 = New Point(lastposx, lastposy)
+            FromPoint = New Point(lastposx, lastposy)
 
 
-            y2 = New Point((bx), (by))
-            Linien(L1) = lastposx & "," & lastposy & "," & (bx) & "," & (by) & ","
+            ToPoint = New Point(bx, by)
+            Linien(L1) = lastposx & "," & lastposy & "," & bx & "," & by & ","
 
             ' L1 stays within 0 to 9999, so Linien needs room for 10000 entries.
             If L1 < 9999 Then
@@ -278,11 +278,11 @@ Partial Public Class Form1
             Linez = Linez + 1
 
 
-            CirclePoints = {x2, y2}
+            LinePoints = {FromPoint, ToPoint}
 
             Dim pen As New Pen(Color.LightGreen, LineW)
 
-            g.DrawLines(pen, CirclePoints)
+            g.DrawLines(pen, LinePoints)
             pen.Dispose()
             PictureBox1.Refresh()
 
@@ -363,16 +363,16 @@ Partial Public Class Form1
 
             End If
 
-            Dim x2 As Point
-            Dim y2 As Point
+            Dim FromPoint As Point
+            Dim ToPoint As Point
 
 
-            x2 = New Point(lastposx, lastposy)
-            y2 = New Point((p1), (p2))
+            FromPoint = New Point(lastposx, lastposy)
+            ToPoint = New Point(p1, p2)
 
 
             'speichere Trace
-            Linien(L1) = lastposx & "," & lastposy & "," & (p1) & "," & (p2) & ","
+            Linien(L1) = lastposx & "," & lastposy & "," & p1 & "," & p2 & ","
 
             If L1 < 9999 Then
                 L1 = L1 + 1
@@ -396,13 +396,13 @@ Partial Public Class Form1
 
             Linez = Linez + 1
 
-            Dim CirclePoints() As Point
+            Dim LinePoints() As Point
 
-            CirclePoints = {x2, y2}
+            LinePoints = {FromPoint, ToPoint}
 
 
             Dim pen As New Pen(Color.LightGreen, LineW)
-            g.DrawLines(pen, CirclePoints)
+            g.DrawLines(pen, LinePoints)
             pen.Dispose()
             PictureBox1.Refresh()
 
@@ -422,7 +422,7 @@ Partial Public Class Form1
     Sub Scheibe()
         Dim i As Integer = 0
 
-        Dim Yellowbrush As New SolidBrush(Color.Black)
+        Dim Blackbrush As New SolidBrush(Color.Black)
 
         off = PictureBox1.Width / 2 'mp0
         offY = PictureBox1.Height / 2
@@ -438,8 +438,8 @@ Partial Public Class Form1
         Dim x4 As Integer = off - rduer
         Dim y4 As Integer = offY - rduer
         Rundx = rduer * 2
-        g.FillEllipse(Yellowbrush, x4, y4, Rundx, Rundx)
-        Yellowbrush.Dispose()
+        g.FillEllipse(Blackbrush, x4, y4, Rundx, Rundx)
+        Blackbrush.Dispose()
 
 
         '######################
@@ -511,15 +511,15 @@ Partial Public Class Form1
     Sub umr()
 
         If global_d_mp_x = "m" Then
-            global_b_x = 200 - (global_b_x2)
+            global_b_x = 200 - global_b_x2
         Else
-            global_b_x = 200 + (global_b_x2)
+            global_b_x = 200 + global_b_x2
         End If
 
         If global_d_mp_y = "m" Then
-            global_b_y = 200 - (global_b_y2)
+            global_b_y = 200 - global_b_y2
         Else
-            global_b_y = 200 + (global_b_y2)
+            global_b_y = 200 + global_b_y2
         End If
 
     End Sub
@@ -621,8 +621,8 @@ Partial Public Class Form1
         Dim rduer2 As Integer
 
         Dim pt3() As String
-        Dim mila As SolidBrush
-        Dim milb As SolidBrush
+        Dim greenBrush As SolidBrush
+        Dim redBrush As SolidBrush
 
         '##########################################
 
@@ -634,8 +634,8 @@ Partial Public Class Form1
 
         g.DrawString(StringToDraw, title, Brushes.Black, xs, ys)
 
-        mila = New SolidBrush(Color.Green)
-        milb = New SolidBrush(Color.Red)
+        greenBrush = New SolidBrush(Color.Green)
+        redBrush = New SolidBrush(Color.Red)
 
         global_ball_i = 0
         For Each global_shoot_each_one As String In global_shoot
@@ -672,18 +672,18 @@ Partial Public Class Form1
 
                 ' The newest shot is filled red, and earlier ones green with a blue outline.
                 If global_ball_i < global_shoot.Count Then
-                    g.FillEllipse(mila, x1, y1, rduer2, rduer2)
+                    g.FillEllipse(greenBrush, x1, y1, rduer2, rduer2)
                     g.DrawEllipse(Pens.Blue, x1, y1, rduer2, rduer2)
                 Else
 
-                    g.FillEllipse(milb, x1, y1, rduer2, rduer2)
+                    g.FillEllipse(redBrush, x1, y1, rduer2, rduer2)
                 End If
 
             End If
         Next
         title.Dispose()
-        mila.Dispose()
-        milb.Dispose()
+        greenBrush.Dispose()
+        redBrush.Dispose()
 
 
         PictureBox1.Refresh()

@@ -15,7 +15,7 @@ Partial Public Class Form1
         Dim k_fakW As Double
 
         Randomize()
-        global_radius_value = Sqrt((global_b_x2 ^ 2 + global_b_y2 ^ 2))
+        global_radius_value = Sqrt(global_b_x2 ^ 2 + global_b_y2 ^ 2)
         Call winkel2()
         ' Next(1, 4) excludes its upper bound, so k is 1, 2 or 3 and picks one of the three
         ' offsets below.
@@ -211,7 +211,7 @@ Partial Public Class Form1
         If (global_b_x2 + global_b_y2) > 0 Then
 
 
-            c = Sqrt((a ^ 2 + b ^ 2))
+            c = Sqrt(a ^ 2 + b ^ 2)
 
 
             ' The angle is converted to whole degrees when stored. For example, x = 3 and y = 4

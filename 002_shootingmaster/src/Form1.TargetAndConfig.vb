@@ -140,9 +140,9 @@ Partial Public Class Form1
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        Dim DD2
-        If VIASS_Version.Text = "V1" Then DD2 = 10
-        If VIASS_Version.Text = "V2" Then DD2 = 22
+        Dim startTick As Integer
+        If VIASS_Version.Text = "V1" Then startTick = 10
+        If VIASS_Version.Text = "V2" Then startTick = 22
 
         If anzcom = 0 Then
             initCom()
@@ -168,13 +168,13 @@ Partial Public Class Form1
         ' at tick 12; with V2 at ticks 22 and 24.
         If startseq < 25 Then
             startseq = startseq + 1
-            If startseq = DD2 Then
+            If startseq = startTick Then
                 If VIASS_Version.Text = "V1" Then SerialPort1.Write("4002,1" & vbCr)
                 If VIASS_Version.Text = "V2" Then SerialPort1.Write("#SMAS" & vbLf)
             End If
             ' Reception is enabled only while Label2 reads "connected"; ComboBox1_Click sets it to
             ' "disconnect".
-            If startseq = DD2 + 2 And Label2.Text = "connected" Then
+            If startseq = startTick + 2 And Label2.Text = "connected" Then
                 RX_data.Enabled = True
                 SAPI.Speak("shootingmaster Start")
             End If
@@ -334,7 +334,7 @@ Partial Public Class Form1
 
         ' x and y are the top-left corner of a 50 by 50 box, and the text is centred horizontally
         ' inside that box.
-        Dim rectF As New RectangleF(x, y, h, w)
+        Dim rectF As New RectangleF(x, y, w, h)
         Dim strFormat As New StringFormat
         strFormat.Alignment = StringAlignment.Center
 
@@ -490,8 +490,8 @@ L0:
         dy = global_b_y2
 
         ' With dx = 3 and dy = 4, nxy is 5 and nx is asin(0.6), about 36.87 degrees.
-        nxy = Math.Sqrt(((dx) ^ 2 + (dy) ^ 2))
-        nx = (Math.Asin((dx) / nxy)) * 180 / Math.PI
+        nxy = Math.Sqrt(dx ^ 2 + dy ^ 2)
+        nx = Math.Asin(dx / nxy) * 180 / Math.PI
 
         ' vwinkel is in degrees clockwise from 12 o'clock. A value on a shared bound such as 50
         ' matches two ranges and is spoken twice.
