@@ -266,7 +266,6 @@ ErrorHandler:
         ComboBox1.Items.AddRange(myPort)
         Me.BackColor = Color.LightGray
 
-        ' UBound is the highest index, one less than the number of ports.
         anzcom = UBound(myPort)
 
         ComboBox1.Text = myPort(0)

@@ -16,25 +16,15 @@ Partial Public Class Form1
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents Timer10 As System.Windows.Forms.Timer
 
-    ''' <summary>
-    ''' Starts as an empty string, not Nothing, so text can be appended to it straight away.
-    ''' </summary>
     Dim RxData As String = ""
     Dim zoom As Integer = 1
     Dim off As Integer
     Dim offY As Integer
     Dim myPort As Array
-    ''' <summary>
-    ''' A bound of 500 gives indices 0 to 500, which is 501 Object slots, each Nothing until it is
-    ''' set.
-    ''' </summary>
     Dim schussx(500) ' 500 Schuss pro Serie
     Dim schusspos(500) 'Schusspositioj
     Dim schusserg(500) 'Schussergebnis
     Dim schussy(500)
-    ''' <summary>
-    ''' Indices run from 0 to 10000, so there are 10001 slots.
-    ''' </summary>
     Dim Linien(10000)
     Dim pam
     Dim sektor As String
@@ -65,11 +55,6 @@ Partial Public Class Form1
     Dim offsety As Integer = 0
     Dim offsetx2 As String = "p"
     Dim offsety2 As String = "p"
-
-    ''' <summary>
-    ''' With no As clause these fields are Object. Option Infer applies only to locals, never to
-    ''' fields.
-    ''' </summary>
     Dim offsetvzx, offsetvzy
     ''' <summary>
     ''' Each arrow field is Object holding one Unicode arrow: U+2190 points left, U+2191 up, U+2192
@@ -94,9 +79,6 @@ Partial Public Class Form1
     Dim TSerie1, TSerie2, TSerie3, TSerie4, TSerie5, TSerie6, TEndergebnis As String
     Dim zaehler As Integer = 0
     Dim Seriennummer As String = ""
-    ''' <summary>
-    ''' Both Wx and Wy are Integer, since the As clause covers the whole list.
-    ''' </summary>
     Dim Wx, Wy As Integer
     Dim bmp As Bitmap
     Dim g As Graphics
@@ -118,9 +100,6 @@ Partial Public Class Form1
     Dim myBrush3 As SolidBrush = New SolidBrush(Color.YellowGreen)
     Dim LineW As Integer
     Dim Tracking As Integer = 0 'zum Ziehenvon Linien
-    ''' <summary>
-    ''' Both kx and ky are Integer.
-    ''' </summary>
     Dim kx, ky As Integer
     Dim lkx As Integer 'last shoot for cross
     Dim korx As Integer = 0 'offsetkorekor
@@ -151,13 +130,7 @@ Partial Public Class Form1
     Dim global_serie_von As Integer = 1
     Dim global_serie_bis As Integer = 60
     Dim StringToDraw As String = ""
-    ''' <summary>
-    ''' Created together with the form, so this list is never Nothing. It can still be empty.
-    ''' </summary>
     Dim global_shoot As New List(Of String)
-    ''' <summary>
-    ''' Created together with the form, like global_shoot, so it can be empty but never Nothing.
-    ''' </summary>
     Dim global_L_res_list As New List(Of String)
     Dim zu As Integer = 0
     Dim global_Ansage As Integer
@@ -168,10 +141,6 @@ Partial Public Class Form1
     Dim global_RX_delay As Integer = 0
     Dim t10 As Integer
 
-    ''' <summary>
-    ''' Field initializers run before this body, so none of them can refer to a control. Controls
-    ''' exist only after InitializeComponent has run.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -180,8 +149,6 @@ Partial Public Class Form1
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            ' components stays Nothing when the designer added no component that needs it. Managed
-            ' parts are released only when disposing is True, never from a finalizer.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
