@@ -850,7 +850,6 @@ Timer6_exit:
 
             NameOfThisFile = NameOfThisFile.Replace(Pfad, "")
             NameOfThisFile = NameOfThisFile.Replace("\", "")
-            NameOfThisFile = NameOfThisFile.Replace("/", "")
             NameOfThisFile = NameOfThisFile.Replace(".sav", "")
             SAPI.Speak("Load setup from " + NameOfThisFile)
             name2.Text = NameOfThisFile
